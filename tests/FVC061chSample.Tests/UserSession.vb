@@ -37,19 +37,19 @@ Friend Class UserSession
     ' Runs a test's body on the UI thread with a new session, and closes the session after it.
     Public Shared Sub Run(ByVal body As Action(Of UserSession))
         Dim failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
-        Using done As New Threading.ManualResetEventSlim
-            Work.Add(Sub()
-                         Try
-                             Using session As New UserSession
-                                 body(session)
-                             End Using
-                         Catch ex As Exception
-                             failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
-                         End Try
-                         done.Set()
-                     End Sub)
-            If Not done.Wait(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("The UI thread did not finish the test.")
-        End Using
+        ' Not disposed: after a time-out the UI thread may still set it.
+        Dim done As New Threading.ManualResetEventSlim
+        Work.Add(Sub()
+                     Try
+                         Using session As New UserSession
+                             body(session)
+                         End Using
+                     Catch ex As Exception
+                         failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                     End Try
+                     done.Set()
+                 End Sub)
+        If Not done.Wait(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("The UI thread did not finish the test.")
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
