@@ -102,35 +102,35 @@ Public Class Form_FVC061CHSAMPLE
                 '***オープン時にCh指定が必要[2008.11.12]
                 Dim nCmp, nEndAddr, nBufferLen As Integer
                 Dim StrCmp As String = "Configuration="
-                Dim sr As New System.IO.StreamReader(m_strIniFilePath)
-                Dim bEnd As Boolean = False
+                Using sr As New System.IO.StreamReader(m_strIniFilePath)
+                    Dim bEnd As Boolean = False
 
-                nEndAddr = StrCmp.Length
-                ' Lines are scanned until one starts with "Configuration=". If no line does,
-                ' ReadLine returns Nothing at end of file, StrLine.Length throws, and the error
-                ' box is shown instead of opening a channel.
-                While (bEnd = False)
-                    Dim StrLine As String
-                    Dim StrLtTarget As String
-                    StrLine = sr.ReadLine()
-                    nBufferLen = StrLine.Length
-                    ' Short lines compare only their own length, so Substring cannot run past the
-                    ' end. For example, "ABC" is compared as 3 characters against the 14-character
-                    ' key and does not match.
-                    If (nBufferLen > nEndAddr) Then
-                        nBufferLen = nEndAddr
-                    End If
-                    StrLtTarget = StrLine.Substring(0, nBufferLen)
-                    nCmp = StrLtTarget.CompareTo(StrCmp)
-                    If (0 = nCmp) Then
-                        ' Only the one character after "Configuration=" is read as the channel, so
-                        ' the channel must be a single digit. A non-digit there makes CInt throw,
-                        ' and that lands in the Catch below.
-                        nCh = CInt(StrLine.Substring(nEndAddr, 1))
-                        bEnd = True
-                    End If
-                End While
-                sr.Close()
+                    nEndAddr = StrCmp.Length
+                    ' Lines are scanned until one starts with "Configuration=". If no line does,
+                    ' ReadLine returns Nothing at end of file, StrLine.Length throws, and the error
+                    ' box is shown instead of opening a channel.
+                    While (bEnd = False)
+                        Dim StrLine As String
+                        Dim StrLtTarget As String
+                        StrLine = sr.ReadLine()
+                        nBufferLen = StrLine.Length
+                        ' Short lines compare only their own length, so Substring cannot run past the
+                        ' end. For example, "ABC" is compared as 3 characters against the 14-character
+                        ' key and does not match.
+                        If (nBufferLen > nEndAddr) Then
+                            nBufferLen = nEndAddr
+                        End If
+                        StrLtTarget = StrLine.Substring(0, nBufferLen)
+                        nCmp = StrLtTarget.CompareTo(StrCmp)
+                        If (0 = nCmp) Then
+                            ' Only the one character after "Configuration=" is read as the channel, so
+                            ' the channel must be a single digit. A non-digit there makes CInt throw,
+                            ' and that lands in the Catch below.
+                            nCh = CInt(StrLine.Substring(nEndAddr, 1))
+                            bEnd = True
+                        End If
+                    End While
+                End Using
 
                 m_video.Open(-1, nCh, -1)
                 ' The flag is set before the controls are filled below. Each assignment there
