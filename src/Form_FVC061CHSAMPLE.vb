@@ -80,8 +80,6 @@ Public Class Form_FVC061CHSAMPLE
     End Sub
 
     Private Sub fnSetIniFile()
-        Dim dialog As New Form_BROWSEINI
-
         ' If the browse dialog is cancelled, the path stays empty and the Else branch closes the
         ' form. That happens both at startup and on reload.
         m_strIniFilePath = ""
