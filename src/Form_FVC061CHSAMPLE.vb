@@ -413,7 +413,7 @@ Public Class Form_FVC061CHSAMPLE
 
     Private Sub CheckBoxAScope_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxAscope.CheckedChanged
         ' An indeterminate state counts as checked.
-        If (CType(CheckBoxAscope.CheckState, Windows.Forms.CheckState) <> Windows.Forms.CheckState.Unchecked) Then
+        If (CheckBoxAscope.CheckState <> Windows.Forms.CheckState.Unchecked) Then
             CFviImageView1.Display.OverlayAscope.Enable = True
             CFviImageView1.Display.OverlayAscope.Active = True
         Else
