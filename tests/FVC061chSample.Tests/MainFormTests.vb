@@ -1,8 +1,7 @@
 Imports System.Drawing
-Imports System.Text.RegularExpressions
 
-' One test a job of the main form, then the rules and error paths that the jobs rest on. Each runs
-' the form with the stand-in board and stubs/FVC06.ini, answering its dialogs as a user would.
+' One test for each thing the main form does, then the rules and error paths those rest on. Each
+' runs the form with the stand-in board and stubs/FVC06.ini, answering its dialogs as a user would.
 Public Class MainFormTests
     Private Shared ReadOnly Ini As String = UserSession.StubIni
 
